@@ -11,6 +11,8 @@ Public Class 一括作成
     Dim 重複ファイル_一括 As Boolean
     Dim ROMFILE_一括() As Byte
     Dim HES_CREATE_FILE_一括() As Byte
+    Dim COM_一括() As String
+    Dim PACH_一括() As String
     Dim RST_3F_一括() As Byte
     Dim RST_2F_一括() As Byte
     Dim VER_04_STR_一括(1) As String
