@@ -53,18 +53,26 @@ Public Class 保存設定テスト
         F.Close()
     End Sub
 
-    'フォルダ指定で名前が空なら「作成時に選択」、語尾追加で文字が空なら「追加しない」で保存
+    'フォルダ指定で名前が空なら「作成時にフォルダを選択する」で保存
     <Fact>
-    Public Sub 空の指定は保存しない()
+    Public Sub フォルダ名が空()
         Dim F = 設定画面()
         F.RadioButton_フォルダ指定.Checked = True
-        F.TextBox_PCE語尾文字.Text = ""
         F.Button2.PerformClick()
         Assert.True(設定.保存フォルダ選択)
-        Assert.False(設定.ファイル語尾_PCE文字TF)
-
         F = 設定画面()
         Assert.True(F.RadioButton_ファルダ作成時.Checked)
+        F.Close()
+    End Sub
+
+    '語尾追加で文字が空なら「追加しない」で保存
+    <Fact>
+    Public Sub 語尾の文字が空()
+        Dim F = 設定画面()
+        F.TextBox_PCE語尾文字.Text = ""
+        F.Button2.PerformClick()
+        Assert.False(設定.ファイル語尾_PCE文字TF)
+        F = 設定画面()
         Assert.False(F.CheckBox_PCE語尾追加.Checked)
         F.Close()
     End Sub
