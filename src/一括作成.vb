@@ -76,6 +76,7 @@ Public Class 一括作成
             TextBox_フォルダ元.Focus()
             TextBox_フォルダ元.ScrollToCaret()
         End If
+        fbd.Dispose()
     End Sub
 #End Region
 #Region "作成元フォルダドラッグ&ドロップ"
@@ -121,6 +122,7 @@ Public Class 一括作成
             TextBox_フォルダ先.Focus()
             TextBox_フォルダ先.ScrollToCaret()
         End If
+        fbd.Dispose()
     End Sub
 #End Region
 #Region "作成先フォルダドラッグ&ドロップ"
@@ -209,6 +211,7 @@ Public Class 一括作成
         TabControl1.SelectedIndex = 0
 
         GroupBox_一括作成.Enabled = False
+        Try 'エラーで中断しても画面を使えるように戻す
         LIST_MSG(ListView_ログ, "総ファイル数  : " & ALL_FILE_COUNT)
         LIST_MSG(ListView_ログ, "PCEファイル数 : " & PCE_FILE_COUNT)
         LIST_MSG(ListView_ログ, "作成中・・・")
@@ -405,6 +408,9 @@ Public Class 一括作成
         End If
         ListView_ME未作成.EndUpdate()
 
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, "一括作成エラー")
+        End Try
         GroupBox_一括作成.Enabled = True
 
     End Sub
@@ -935,8 +941,10 @@ Public Class 一括作成
         sf.Alignment = StringAlignment.Near
         sf.LineAlignment = StringAlignment.Center
         e.Graphics.DrawString(ComboBox_ファイル語尾_曲数.Items(e.Index).ToString(), _
-                              e.Font, fo, e.Bounds, StringFormat.GenericDefault)
+                              e.Font, fo, e.Bounds, sf)
         e.DrawFocusRectangle()
+        fo.Dispose()
+        sf.Dispose()
     End Sub
 
     Private Sub ComboBox_ファイル語尾_曲数_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBox_ファイル語尾_曲数.SelectedIndexChanged

@@ -152,6 +152,7 @@ Public Class 保存設定
             Me.TextBox_フォルダ名.Focus()
             Me.TextBox_フォルダ名.ScrollToCaret()
         End If
+        fbd.Dispose()
 
     End Sub
 
@@ -198,8 +199,10 @@ Public Class 保存設定
             sf.Alignment = StringAlignment.Near
             sf.LineAlignment = StringAlignment.Center
             'タイトルを描画する
-            e.Graphics.DrawString(Me.ComboBox_ファイル語尾_曲数.Items(e.Index).ToString(), e.Font, b, e.Bounds, StringFormat.GenericDefault)
+            e.Graphics.DrawString(Me.ComboBox_ファイル語尾_曲数.Items(e.Index).ToString(), e.Font, b, e.Bounds, sf)
             e.DrawFocusRectangle()
+            b.Dispose()
+            sf.Dispose()
         End If
     End Sub
 

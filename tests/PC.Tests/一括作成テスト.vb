@@ -146,6 +146,18 @@ Public Class 一括作成テスト
         F.Close()
     End Sub
 
+    '作成中のエラー(ロックされた ROM): メッセージを出し、画面を使えるように戻す
+    <Fact>
+    Public Sub 作成中のエラー()
+        Dim F = 一括作成画面()
+        Dim 元 = ROMフォルダ(ファイル("A.pce", ROM_A))
+        Using ロック As New FileStream(Path.Combine(元, "A.pce"), FileMode.Open, FileAccess.Read, FileShare.None)
+            Assert.Equal({"一括作成エラー"}, 一括作成実行(F, 元, 空フォルダ()))
+        End Using
+        Assert.True(F.GroupBox_一括作成.Enabled)
+        F.Close()
+    End Sub
+
     '右クリックのコピー: 各一覧を見出し付きでクリップボードへ
     <Fact>
     Public Sub 一覧のコピー()
