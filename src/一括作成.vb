@@ -52,7 +52,7 @@ Public Class 一括作成
     End Sub
 
 #Region "作成元フォルダを指定"
-    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button_参照元.Click
+    Private Sub Button_参照元_Click(sender As Object, e As EventArgs) Handles Button_参照元.Click
         Dim fbd As New FolderBrowserDialog()
 
         'ダイアログの説明を指定する
@@ -98,7 +98,7 @@ Public Class 一括作成
     End Sub
 #End Region
 #Region "作成先フォルダを指定"
-    Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button_参照先.Click
+    Private Sub Button_参照先_Click(sender As Object, e As EventArgs) Handles Button_参照先.Click
         Dim fbd As New FolderBrowserDialog()
 
         'ダイアログの説明を指定する

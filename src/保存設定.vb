@@ -2,7 +2,7 @@ Imports System.IO
 
 Public Class 保存設定
 
-    Private Sub Form6_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub 保存設定_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         'ファイル語尾_曲数 ドロップダウンリストに文字を追加
         Me.ComboBox_ファイル語尾_曲数.Items.Add("ALL数")
