@@ -37,7 +37,7 @@ Partial Class 保存設定
         Me.GroupBox2 = New System.Windows.Forms.GroupBox()
         Me.Button_フォルダ = New System.Windows.Forms.Button()
         Me.RadioButton_フォルダ指定 = New System.Windows.Forms.RadioButton()
-        Me.RadioButton_ファルダ作成時 = New System.Windows.Forms.RadioButton()
+        Me.RadioButton_フォルダ作成時 = New System.Windows.Forms.RadioButton()
         Me.Button1 = New System.Windows.Forms.Button()
         Me.Button2 = New System.Windows.Forms.Button()
         Me.GroupBox1.SuspendLayout()
@@ -164,7 +164,7 @@ Partial Class 保存設定
         Me.GroupBox2.Controls.Add(Me.Button_フォルダ)
         Me.GroupBox2.Controls.Add(Me.RadioButton_フォルダ指定)
         Me.GroupBox2.Controls.Add(Me.Label1)
-        Me.GroupBox2.Controls.Add(Me.RadioButton_ファルダ作成時)
+        Me.GroupBox2.Controls.Add(Me.RadioButton_フォルダ作成時)
         Me.GroupBox2.Controls.Add(Me.TextBox_フォルダ名)
         Me.GroupBox2.Location = New System.Drawing.Point(12, 12)
         Me.GroupBox2.Name = "GroupBox2"
@@ -193,17 +193,17 @@ Partial Class 保存設定
         Me.RadioButton_フォルダ指定.Text = "フォルダを指定する (注意：同じファイルが存在する場合は自動的に上書きをします)"
         Me.RadioButton_フォルダ指定.UseVisualStyleBackColor = True
         '
-        'RadioButton_ファルダ作成時
+        'RadioButton_フォルダ作成時
         '
-        Me.RadioButton_ファルダ作成時.AutoSize = True
-        Me.RadioButton_ファルダ作成時.Checked = True
-        Me.RadioButton_ファルダ作成時.Location = New System.Drawing.Point(6, 18)
-        Me.RadioButton_ファルダ作成時.Name = "RadioButton_ファルダ作成時"
-        Me.RadioButton_ファルダ作成時.Size = New System.Drawing.Size(155, 16)
-        Me.RadioButton_ファルダ作成時.TabIndex = 0
-        Me.RadioButton_ファルダ作成時.TabStop = True
-        Me.RadioButton_ファルダ作成時.Text = "作成時にフォルダを選択する"
-        Me.RadioButton_ファルダ作成時.UseVisualStyleBackColor = True
+        Me.RadioButton_フォルダ作成時.AutoSize = True
+        Me.RadioButton_フォルダ作成時.Checked = True
+        Me.RadioButton_フォルダ作成時.Location = New System.Drawing.Point(6, 18)
+        Me.RadioButton_フォルダ作成時.Name = "RadioButton_フォルダ作成時"
+        Me.RadioButton_フォルダ作成時.Size = New System.Drawing.Size(155, 16)
+        Me.RadioButton_フォルダ作成時.TabIndex = 0
+        Me.RadioButton_フォルダ作成時.TabStop = True
+        Me.RadioButton_フォルダ作成時.Text = "作成時にフォルダを選択する"
+        Me.RadioButton_フォルダ作成時.UseVisualStyleBackColor = True
         '
         'Button1
         '
@@ -254,7 +254,7 @@ Partial Class 保存設定
     Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
     Friend WithEvents Button_フォルダ As System.Windows.Forms.Button
     Friend WithEvents RadioButton_フォルダ指定 As System.Windows.Forms.RadioButton
-    Friend WithEvents RadioButton_ファルダ作成時 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButton_フォルダ作成時 As System.Windows.Forms.RadioButton
     Friend WithEvents TextBox_PCE語尾文字 As System.Windows.Forms.TextBox
     Friend WithEvents CheckBox_PCE語尾追加 As System.Windows.Forms.CheckBox
     Friend WithEvents CheckBox_ファイル語尾_曲数 As System.Windows.Forms.CheckBox

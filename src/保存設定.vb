@@ -12,7 +12,7 @@ Public Class 保存設定
         If My.Settings.保存フォルダ選択 = True Then
             ' Setting Checked raises the CheckedChanged handlers, which enable or disable the
             ' folder text box and button to match.
-            Me.RadioButton_ファルダ作成時.Checked = True
+            Me.RadioButton_フォルダ作成時.Checked = True
         Else
             Me.RadioButton_フォルダ指定.Checked = True
         End If
@@ -64,7 +64,7 @@ Public Class 保存設定
     Private Sub Button2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button2.Click
         '設定保存
         '保存フォルダ
-        If Me.RadioButton_ファルダ作成時.Checked = True Then
+        If Me.RadioButton_フォルダ作成時.Checked = True Then
             My.Settings.保存フォルダ選択 = True
         Else
             My.Settings.保存フォルダ選択 = False
@@ -160,9 +160,9 @@ Public Class 保存設定
     ''' Both radio buttons raise CheckedChanged on every switch, so each handler acts only for the
     ''' one that became checked.
     ''' </summary>
-    Private Sub RadioButton_ファルダ作成時_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton_ファルダ作成時.CheckedChanged
+    Private Sub RadioButton_フォルダ作成時_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton_フォルダ作成時.CheckedChanged
         '作成時にフォルダを選択するをクリックしたら
-        If Me.RadioButton_ファルダ作成時.Checked = True Then
+        If Me.RadioButton_フォルダ作成時.Checked = True Then
             Me.Button_フォルダ.Enabled = False
             Me.TextBox_フォルダ名.Enabled = False
         End If

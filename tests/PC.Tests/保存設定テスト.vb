@@ -15,7 +15,7 @@ Public Class 保存設定テスト
     <Fact>
     Public Sub 設定を保存して次回も表示()
         Dim F = 設定画面()
-        Assert.True(F.RadioButton_ファルダ作成時.Checked)
+        Assert.True(F.RadioButton_フォルダ作成時.Checked)
         Assert.False(F.TextBox_フォルダ名.Enabled)
         Assert.False(F.Button_フォルダ.Enabled)
         Assert.Equal("", F.TextBox_フォルダ名.Text)
@@ -61,7 +61,7 @@ Public Class 保存設定テスト
         F.Button2.PerformClick()
         Assert.True(設定.保存フォルダ選択)
         F = 設定画面()
-        Assert.True(F.RadioButton_ファルダ作成時.Checked)
+        Assert.True(F.RadioButton_フォルダ作成時.Checked)
         F.Close()
     End Sub
 
