@@ -239,8 +239,8 @@ Public Class 一括作成
                 ElseIf ROMFILE_一括.Length Mod 4096 = 512 Then 'サイズ/4096の余りが512の場合
                     If CheckBox_ME形式.Checked = True Then
                         Dim tempBYTE(ROMFILE_一括.Length - 512 - 1) As Byte
-                        For i3 As Integer = 512 To ROMFILE_一括.Length - 1
-                            tempBYTE(i3 - 512) = D_BIT(ROMFILE_一括(i3))
+                        For i As Integer = 512 To ROMFILE_一括.Length - 1
+                            tempBYTE(i - 512) = D_BIT(ROMFILE_一括(i))
                         Next
                         ROMFILE_一括 = tempBYTE.Clone()
                         ReDim tempBYTE(0)
@@ -264,15 +264,14 @@ Public Class 一括作成
                     ReDim HES_CREATE_FILE_一括(HES_SIZE_INT_一括(0) - 1)
 
                     'CMD(コマンド解析)
-                    For i11 As Integer = 0 To COM_一括.Length - 1
-                        コマンド実行(COM_一括(i11), HES_CREATE_FILE_一括, ROMFILE_一括)
+                    For i As Integer = 0 To COM_一括.Length - 1
+                        コマンド実行(COM_一括(i), HES_CREATE_FILE_一括, ROMFILE_一括)
                     Next
 
                     'PACH(パッチデータ)
-                    Dim n15 As Integer = PACH_一括.Length
                     If PACH_一括(0) <> "" Then
-                        For r0 As Integer = 0 To n15 - 1
-                            パッチ実行(PACH_一括(r0), HES_CREATE_FILE_一括)
+                        For i As Integer = 0 To PACH_一括.Length - 1
+                            パッチ実行(PACH_一括(i), HES_CREATE_FILE_一括)
                         Next
                     End If
 
@@ -380,8 +379,8 @@ Public Class 一括作成
         If DB不一致_PCE数_一括 = 0 Then
             LIST_MSG(ListView_DB不一致, "データベース不一致ファイルはありません")
         Else
-            For i2 As Integer = 0 To DB不一致_PCE数_一括 - 1
-                LIST_MSG(ListView_DB不一致, DB不一致_PCE_FNAME_一括(i2))
+            For i As Integer = 0 To DB不一致_PCE数_一括 - 1
+                LIST_MSG(ListView_DB不一致, DB不一致_PCE_FNAME_一括(i))
             Next
         End If
         ListView_DB不一致.EndUpdate()
@@ -391,8 +390,8 @@ Public Class 一括作成
         If DB重複_PCE数_一括 = 0 Then
             LIST_MSG(ListView_重複, "重複ファイルはありません")
         Else
-            For i2 As Integer = 0 To DB重複_PCE数_一括 - 1
-                LIST_MSG(ListView_重複, 重複_FNAME_一括(i2))
+            For i As Integer = 0 To DB重複_PCE数_一括 - 1
+                LIST_MSG(ListView_重複, 重複_FNAME_一括(i))
             Next
         End If
         ListView_重複.EndUpdate()
@@ -402,8 +401,8 @@ Public Class 一括作成
         If ME未作成_PCE数_一括 = 0 Then
             LIST_MSG(ListView_ME未作成, "MagicEngine形式の未作成ファイルはありません")
         Else
-            For i2 As Integer = 0 To ME未作成_PCE数_一括 - 1
-                LIST_MSG(ListView_ME未作成, ME未作成_FNAME_一括(i2))
+            For i As Integer = 0 To ME未作成_PCE数_一括 - 1
+                LIST_MSG(ListView_ME未作成, ME未作成_FNAME_一括(i))
             Next
         End If
         ListView_ME未作成.EndUpdate()
@@ -493,8 +492,8 @@ Public Class 一括作成
         HES_RST_3F2(138) = ST2_INT1(INIT_0607_STR_一括(Seikei), 2, 2)
         HES_RST_3F2(139) = ST2_INT1(INIT_0607_STR_一括(Seikei), 0, 2)
 
-        For i4 As Integer = 0 To HES_RST_3F2.Length - 1
-            HES_CREATE_FILE_一括(RST_ADDR_INT_一括(Seikei) + i4) = HES_RST_3F2(i4)
+        For i As Integer = 0 To HES_RST_3F2.Length - 1
+            HES_CREATE_FILE_一括(RST_ADDR_INT_一括(Seikei) + i) = HES_RST_3F2(i)
         Next
     End Sub
 #End Region
@@ -663,18 +662,18 @@ Public Class 一括作成
                         CMD_COUNT = PCHR1_44_STR_一括.Length
                         CMD_COUNT2 = 0
                         CMD_NUM = 0
-                        For i3 As Integer = 0 To CMD_COUNT - 3
-                            COM_CHECK_STR_一括 = PCHR1_44_STR_一括.Substring(i3, 3)
+                        For i As Integer = 0 To CMD_COUNT - 3
+                            COM_CHECK_STR_一括 = PCHR1_44_STR_一括.Substring(i, 3)
                             If COM_CHECK_STR_一括 = " C " OrElse COM_CHECK_STR_一括 = "　C　" OrElse COM_CHECK_STR_一括 = "　C " OrElse COM_CHECK_STR_一括 = " C　" OrElse COM_CHECK_STR_一括 = " X " OrElse COM_CHECK_STR_一括 = "　X　" _
                                 OrElse COM_CHECK_STR_一括 = "　X " OrElse COM_CHECK_STR_一括 = " X　" Then
                                 ReDim Preserve COM_一括(CMD_NUM)
-                                COM_一括(CMD_NUM) = Trim(PCHR1_44_STR_一括.Substring(CMD_COUNT2, i3 - CMD_COUNT2 + 1))
+                                COM_一括(CMD_NUM) = Trim(PCHR1_44_STR_一括.Substring(CMD_COUNT2, i - CMD_COUNT2 + 1))
                                 CMD_NUM = CMD_NUM + 1
-                                CMD_COUNT2 = i3 + 1
+                                CMD_COUNT2 = i + 1
                             End If
-                            If (CMD_COUNT - 3) = i3 Then
+                            If (CMD_COUNT - 3) = i Then
                                 ReDim Preserve COM_一括(CMD_NUM)
-                                COM_一括(CMD_NUM) = Trim(PCHR1_44_STR_一括.Substring(CMD_COUNT2, i3 - CMD_COUNT2 + 3))
+                                COM_一括(CMD_NUM) = Trim(PCHR1_44_STR_一括.Substring(CMD_COUNT2, i - CMD_COUNT2 + 3))
                             End If
                         Next
 
@@ -731,18 +730,18 @@ Public Class 一括作成
                             Dim CMD_COUNT As Integer = PCHR1_44_STR_一括.Length
                             Dim CMD_COUNT2 As Integer = 0
                             If PCHR1_44_STR_一括.Length <> 0 Then
-                                For i3 As Integer = 0 To CMD_COUNT - 3
-                                    Dim COM_CHECK_STR_一括 As String = PCHR1_44_STR_一括.Substring(i3, 3)
+                                For i As Integer = 0 To CMD_COUNT - 3
+                                    Dim COM_CHECK_STR_一括 As String = PCHR1_44_STR_一括.Substring(i, 3)
                                     If COM_CHECK_STR_一括 = " C " OrElse COM_CHECK_STR_一括 = "　C　" OrElse COM_CHECK_STR_一括 = "　C " OrElse COM_CHECK_STR_一括 = " C　" OrElse COM_CHECK_STR_一括 = " X " OrElse COM_CHECK_STR_一括 = "　X　" OrElse COM_CHECK_STR_一括 = "　X " OrElse COM_CHECK_STR_一括 = " X　" Then
                                         ReDim Preserve COM_一括(CMD_NUM)
-                                        COM_一括(CMD_NUM) = Trim(PCHR1_44_STR_一括.Substring(CMD_COUNT2, i3 - CMD_COUNT2 + 1))
+                                        COM_一括(CMD_NUM) = Trim(PCHR1_44_STR_一括.Substring(CMD_COUNT2, i - CMD_COUNT2 + 1))
 
                                         CMD_NUM = CMD_NUM + 1
-                                        CMD_COUNT2 = i3 + 1
+                                        CMD_COUNT2 = i + 1
                                     End If
-                                    If (CMD_COUNT - 3) = i3 Then
+                                    If (CMD_COUNT - 3) = i Then
                                         ReDim Preserve COM_一括(CMD_NUM)
-                                        COM_一括(CMD_NUM) = Trim(PCHR1_44_STR_一括.Substring(CMD_COUNT2, i3 - CMD_COUNT2 + 3))
+                                        COM_一括(CMD_NUM) = Trim(PCHR1_44_STR_一括.Substring(CMD_COUNT2, i - CMD_COUNT2 + 3))
 
                                         CMD_NUM = CMD_NUM + 1
                                     End If
