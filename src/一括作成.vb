@@ -185,7 +185,7 @@ Public Class 一括作成
         End If
 
         ALL_DIR_FNAME = System.IO.Directory.GetFiles(FOL_DIR元, "*", System.IO.SearchOption.AllDirectories)
-        ALL_FILE_COUNT = System.IO.Directory.GetFiles(FOL_DIR元, "*", System.IO.SearchOption.AllDirectories).Length
+        ALL_FILE_COUNT = ALL_DIR_FNAME.Length
         PCE_FILE_COUNT = System.IO.Directory.GetFiles(FOL_DIR元, "*.pce", System.IO.SearchOption.AllDirectories).Length
 
         Dim 残_FLG As Boolean
@@ -193,7 +193,6 @@ Public Class 一括作成
         Dim DB不一致_PCE_FNAME_一括(0) As String
         Dim 重複_FNAME_一括(0) As String
         Dim ME未作成_FNAME_一括(0) As String
-        Dim FNAME2_一括 As String
 
         プログレスバー設定1(0, ALL_FILE_COUNT)
         Dim MEFILE_一括_COUNT As Integer = 0
@@ -242,8 +241,7 @@ Public Class 一括作成
                         For i As Integer = 512 To ROMFILE_一括.Length - 1
                             tempBYTE(i - 512) = D_BIT(ROMFILE_一括(i))
                         Next
-                        ROMFILE_一括 = tempBYTE.Clone()
-                        ReDim tempBYTE(0)
+                        ROMFILE_一括 = tempBYTE
                     Else
                         残_FLG = True
                         ME形式後CNAME_FLG = True  '110418③
@@ -319,8 +317,7 @@ Public Class 一括作成
                         Dim FNAME1_一括 As String = ""
                         For FO_COUNT As Integer = 0 To 作成ファイル数 - 1
                             FNAME1_一括 = System.IO.Path.GetFileNameWithoutExtension(FOL_DIR_FNAME(FO_COUNT))
-                            FNAME2_一括 = FILE_NM
-                            If FNAME1_一括 = FNAME2_一括 Then
+                            If FNAME1_一括 = FILE_NM Then
                                 重複ファイル_一括 = True
                             End If
                         Next
@@ -361,7 +358,6 @@ Public Class 一括作成
         プログレスバー設定3()
 
         LIST_NO = ListView_ログ.Items.Count - 1
-        LIST_FNAME = New System.Windows.Forms.ListViewItem
         LIST_FNAME = ListView_ログ.Items.Item(LIST_NO)
         ListView_ログ.Items.Remove(LIST_FNAME)
 
@@ -827,8 +823,7 @@ Public Class 一括作成
 #Region "ログ出力"
     Public Sub LIST_MSG(ByVal LISTV As ListView, ByVal MSG As String)
 
-        Dim MSG2() As String = New String() {MSG}
-        Dim LV As ListViewItem = New ListViewItem(MSG2)
+        Dim LV As ListViewItem = New ListViewItem(MSG)
 
         LISTV.Items.Add(LV)
         LISTV.EnsureVisible(LISTV.Items.Count - 1)
