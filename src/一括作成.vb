@@ -552,7 +552,7 @@ Public Class 一括作成
         ReDim PACH_一括(0)
 
         Do Until IsNothing(line)
-            Dim PCHR1_BUF() As String = line.Split(Chr(9))
+            Dim PCHR1_BUF() As String = line.Split(ControlChars.Tab)
 
             PCHR1_1_STR_一括 = PCHR1_BUF(0)
             PCHR1_2_STR_一括 = PCHR1_BUF(1)
@@ -758,7 +758,7 @@ Public Class 一括作成
                                 Exit Sub
                             End If
 
-                            Dim PCHR2_BUF() As String = line.Split(Chr(9))
+                            Dim PCHR2_BUF() As String = line.Split(ControlChars.Tab)
 
                             PCHR1_1_STR_一括 = PCHR2_BUF(0)
                             PCHR1_2_STR_一括 = PCHR2_BUF(1)
